@@ -109,6 +109,10 @@ err_Renamed:
             If ComCmd.WConfig = False Then FrmMain.ToolStripProgressBar1.Value = 60
         End If
 
+        If ReadWriteData(ModAddr, 3, 1400, 16, 0) Then
+            If ComCmd.WConfig = False Then FrmMain.ToolStripProgressBar1.Value = 80
+        End If
+
         If ReadWriteData(ModAddr, 3, 1300, 10, 0) Then
             If ComCmd.WConfig = False Then FrmMain.ToolStripProgressBar1.Value = 100
         End If
