@@ -38,7 +38,8 @@ Public Class MyControl
         myNumeric1.SetBounds(325, 3, 70, 20)
         LblName.SetBounds(0, 6, 150, 18)
         LblUnit.SetBounds(397, 6, 25, 18)
-        LblValue.SetBounds(425, 6, 90, 18)
+        LblValue.SetBounds(425, 6, 0, 18)
+        LblValue.AutoSize = True
         LblValue.Name = "LblValue"
         LblRange.SetBounds(515, 6, 85, 18)
         Controls.AddRange(New Control() {LblName, myTrackBar1, myNumeric1, LblUnit, LblValue, LblRange})
@@ -131,6 +132,7 @@ Public Class MyControl
             mNumRightMove = value
             myNumeric1.Left = 325 + value
             LblUnit.Left = myNumeric1.Right + 2
+            LblValue.Left = LblUnit.Right + 3
         End Set
     End Property
 

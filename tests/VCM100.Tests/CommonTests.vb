@@ -83,15 +83,16 @@ Public Class CommonTests
 
     <Fact>
     Public Sub DroplistWidth_WidensToWidestItemOnly()
-        Dim box As New ComboBox With {.DropDownWidth = 40}
-        box.Items.Add(New String("W"c, 30))
-        SetCombobox_DroplistWidth(box)
-        Dim wide As Integer = box.DropDownWidth
-        Assert.True(wide > 40)
-        box.Items.Clear()
-        box.Items.Add("W")
-        SetCombobox_DroplistWidth(box)
-        Assert.Equal(wide, box.DropDownWidth)
+        Using box As New ComboBox With {.DropDownWidth = 40}
+            box.Items.Add(New String("W"c, 30))
+            SetCombobox_DroplistWidth(box)
+            Dim wide As Integer = box.DropDownWidth
+            Assert.True(wide > 40)
+            box.Items.Clear()
+            box.Items.Add("W")
+            SetCombobox_DroplistWidth(box)
+            Assert.Equal(wide, box.DropDownWidth)
+        End Using
     End Sub
 
     <Fact>

@@ -5,6 +5,7 @@
 ''' FrmMain shown, with the voltage page opened by its Load.
 ''' </summary>
 Public Class ProgramTests
+    Implements IDisposable
 
     ''' <summary>Starts the program anew; a language of Nothing keeps the saved one.</summary>
     Friend Shared Function StartProgram(Optional ByVal language As String = "0") As FrmMain
@@ -15,6 +16,11 @@ Public Class ProgramTests
         main.Show()
         Return main
     End Function
+
+    ''' <summary>Closes the program after each test, so that no window is left to the finalizers.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Global.VCM100.My.MyProject.Forms.FrmMain = Nothing
+    End Sub
 
     Private Shared Function Page() As Frm_Volt
         Return Global.VCM100.My.MyProject.Forms.Frm_Volt
