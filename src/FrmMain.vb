@@ -43,9 +43,11 @@ Public Class FrmMain
         ToolStripProgressBar1.Value = 0
         If ReadModConfig() Then
             IndataConfig = InData.Clone()
-            Define.ReadWriteFlag = 1
-            Frm_Volt.Enabled = False
-            Frm_Volt.Enabled = True
+            For Each f As Form In Me.MdiChildren
+                Define.ReadWriteFlag = 1
+                f.Enabled = False
+                f.Enabled = True
+            Next
         Else
             MsgBox(Info(info_Text.读取配置数据错误))
         End If

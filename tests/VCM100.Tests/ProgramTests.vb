@@ -126,5 +126,15 @@ Public Class ProgramTests
         Assert.Equal(5, Page.MyControl102.CTrackValue)
         Assert.True(Page.CheckBox2.Checked)
         Assert.Equal("460V", Page.MyControl101.Controls("LblValue").Text)
+
+        ' With the page closed the read shows no message; the page shows the values when reopened.
+        Page.MyControl1.CTrackValue = 230
+        Page.Close()
+        Assert.Equal(230, IndataConfig(1))
+        main.ReadToolStripMenuItem.PerformClick()
+        Assert.Empty(main.MdiChildren)
+        Assert.Equal(0, Define.ReadWriteFlag)
+        main.ChineseToolStripMenuItem.PerformClick()
+        Assert.Equal(400, Page.MyControl1.CTrackValue)
     End Sub
 End Class
