@@ -143,6 +143,7 @@ err_Renamed:
         Dim Times As Byte = 3
         Dim Data_Fig As Byte = 3
         Dim STData As UInt16 = 0
+        Dim ByteNum_Auto As Boolean = (ByteNum = 0)
 
         On Error GoTo 50
 
@@ -167,7 +168,7 @@ err_Renamed:
             Do
                 ret = False
                 If Com_Err = True Then GoTo 50
-                If ByteNum = 0 Then
+                If ByteNum = 0 Or ByteNum_Auto Then
                     If FunNum = 3 Then
                         ' Reply length for a register read is address, function, byte count, two
                         ' bytes per register and two CRC bytes, so 22 registers expect 49 bytes.
@@ -236,9 +237,8 @@ err_Renamed:
 
 AbortSend:
 
-                ' With no reply length known, the call returns False right after sending and does
-                ' not wait.
-                If ByteNum = 0 Then Return ret
+                ' With no reply length known, the call fails right after sending and does not wait.
+                If ByteNum = 0 Then GoTo 50
                 ReDim DataBuffer(ByteNum - 1)
 
                 Tmr_Rxd_Flag = False
@@ -332,8 +332,9 @@ Avai:
                 Times -= 1
             Loop
 
-            ' Only function 3 is split. ByteNum is cleared so the next packet's reply length is
-            ' worked out from its own count.
+            ' Only function 3 is split, and a packet that fails every attempt ends the read. ByteNum
+            ' is cleared so the next packet's reply length is worked out from its own count.
+            If ret = False Then Exit Do
             If DataLeng <= Max_DataLeng Or FunNum = 1 Or FunNum = 5 Or FunNum = 6 Then Exit Do
             I1 += Max_DataLeng
             DataLeng -= Max_DataLeng
@@ -727,14 +728,14 @@ Avai:
     End Sub
 
     ''' <summary>
-    ''' Model, port and InitValue(3) are set to fixed values here and not read from the settings. A
-    ''' blank language or update value falls back to "0".
+    ''' Model and port are set to fixed values here and not read from the settings. A blank language
+    ''' or update value falls back to "0", a blank first operator password to "9600".
     ''' </summary>
     Public Sub ReadInitValue()
         InitValue(0) = "VCM100"
         InitValue(1) = My.Settings.Languange
         InitValue(2) = "USB"
-        InitValue(3) = "9600"
+        InitValue(3) = My.Settings.Technician1
         InitValue(4) = My.Settings.Technician2
         InitValue(5) = My.Settings.Engineer
         InitValue(6) = My.Settings.Update
@@ -1068,6 +1069,8 @@ Exit_Str:
         Catch ex As Exception
             '回复默认
             Com.DropDownWidth = maxDropDownWidth
+        Finally
+            g.Dispose()
         End Try
 
     End Sub

@@ -63,10 +63,8 @@ Public Class Frm_Volt
             ' skips every line after it, and those controls keep their previous values.
             ComboBox1.SelectedIndex = Define.IndataConfig(Start_Add + 0)
             MyControl1.CTrackValue = Define.IndataConfig(Start_Add + 1)
-            MyControl2.CTrackValue = Define.IndataConfig(Start_Add + 19)
             MyControl3.CTrackValue = Define.IndataConfig(Start_Add + 3)
             MyControl4.CTrackValue = Define.IndataConfig(Start_Add + 4)
-            MyControl5.CTrackValue = Define.IndataConfig(Start_Add + 20)
             ' A nonzero stored value checks the box, and that change enables or disables the
             ' matching panel through CheckBoxNum_CheckedChanged.
             CheckBox1.Checked = Define.IndataConfig(Start_Add + 2)
@@ -83,6 +81,8 @@ Public Class Frm_Volt
             MyControl2.CTrackValue_init = Format(MyControl1.CTrackValue, "0")
             MyControl5.CTrackValue_init = Format(MyControl1.CTrackValue, "0")
 
+            MyControl2.CTrackValue = Define.IndataConfig(Start_Add + 19)
+            MyControl5.CTrackValue = Define.IndataConfig(Start_Add + 20)
             MyControl101.CTrackValue = Define.IndataConfig(Start_Add + 6)
             MyControl102.CTrackValue = Define.IndataConfig(Start_Add + 7)
             MyControl103.CTrackValue = Define.IndataConfig(Start_Add + 9)

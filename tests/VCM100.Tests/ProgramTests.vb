@@ -34,7 +34,10 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub Start_OpensVoltagePageWithFactoryValues()
+        Global.VCM100.My.MySettings.Default.Technician1 = "1234"
         Dim main = StartProgram()
+        Global.VCM100.My.MySettings.Default.Technician1 = ""
+        Assert.Equal("1234", OperatePW(0, 0))
         Assert.Same(Page, main.MdiChildren.Single())
         Assert.Equal(230, Page.MyControl1.CTrackValue)
         Assert.Equal(100, Page.MyControl3.CTrackValue)

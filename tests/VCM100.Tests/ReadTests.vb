@@ -42,6 +42,10 @@ Public Class ReadTests
         For a As Integer = 0 To 199
             Assert.Equal(a, CInt(InData(a)))
         Next
+        ' A middle packet that fails every attempt fails the read, though the last one succeeds.
+        USB_HID.Registers.Remove(100)
+        Assert.False(ReadWriteData(1, 3, 0, 200))
+        Assert.True(ComData_Err)
     End Sub
 
     <Fact>
@@ -51,5 +55,18 @@ Public Class ReadTests
         Assert.False(ReadWriteData(1, 3, 1000, 22))
         Assert.True(ComData_Err)
         Assert.False(ReadModConfig())
+
+        ' A reply lost once is asked for again and read as the first would have been.
+        Dim lost As EventHandler = Sub() USB_HID.Registers(1020) = 0
+        InData = New UInt16(397) {}
+        InData(1) = 7
+        AddHandler Tmr_Rxd.Tick, lost
+        Try
+            Assert.True(ReadWriteData(1, 6, 1020, 300))
+        Finally
+            RemoveHandler Tmr_Rxd.Tick, lost
+        End Try
+        Assert.Equal(300, CInt(USB_HID.Registers(1020)))
+        Assert.Equal(7, CInt(InData(1)))
     End Sub
 End Class
