@@ -89,8 +89,6 @@ err_Renamed:
     ''' shown only when no config write is running.
     ''' </summary>
     Public Function ReadModConfig() As Boolean
-        Dim ret As Boolean = False
-
         If OpenCom() = False Then Return False
         If InitValue(0) <> "VCM100" And InitValue(0) <> "HMP300-S" Then
             Return False
@@ -123,8 +121,7 @@ err_Renamed:
             End If
         End If
 
-        ret = True
-        Return ret
+        Return True
     End Function
 
     ''' <summary>
@@ -445,9 +442,9 @@ Avai:
     ''' </summary>
     Public Function BitState(ByVal D As UInt16) As Boolean
         If (D Mod 16) < 8 Then
-            BitState = IIf(((BitData((D \ 16)) >> ((D Mod 16) + 8) And (1)) = 1), True, False)
+            BitState = IIf(((BitData(D \ 16) >> ((D Mod 16) + 8) And 1) = 1), True, False)
         Else
-            BitState = IIf(((BitData((D \ 16)) >> ((D Mod 16) - 8) And (1)) = 1), True, False)
+            BitState = IIf(((BitData(D \ 16) >> ((D Mod 16) - 8) And 1) = 1), True, False)
         End If
     End Function
 
@@ -524,7 +521,6 @@ Avai:
     ''' single space.
     ''' </summary>
     Public Function AlarmLogName(ByVal num As Byte, ByVal Num1 As Byte) As String    '取显示日志内容
-        Dim ret As String = ""
         Select Case num '日志分类
             Case 4
                 AlarmLogName = GetActionName(Num1 + 16)
@@ -610,10 +606,7 @@ Avai:
         Dim a1 As String
         Dim fileNumber As Int16
         Dim title As String = ""
-        Dim Num As Int16 = 0
         Dim Read_Bz As Boolean = False
-
-        Dim Op_Status(12) As String
         Dim Read_End As Boolean
         Try
             a1 = Application.StartupPath & "\fonts.h"
@@ -784,17 +777,14 @@ Avai:
         Dim indata As UInt16 = 0
         Dim str_data As UInt16 = 0
 
-        tptext = ""
-        J1 = 0
-
 Loop_Strr:
         Select Case Config_flag
             Case 0
-                indata = InitConfig(str_Num + J1 * 1)
+                indata = InitConfig(str_Num + J1)
             Case 1
-                indata = ModConfig(str_Num + J1 * 1)
+                indata = ModConfig(str_Num + J1)
             Case Else
-                indata = IndataConfig(str_Num + J1 * 1)
+                indata = IndataConfig(str_Num + J1)
         End Select
         ' Swaps the bytes so the first character sits in the high byte. 64000 is 250*256, the
         ' smallest word whose first byte is a lead byte.
@@ -930,11 +920,11 @@ Exit_Str:
             For I1 = 0 To 9
                 Select Case Indata_fig
                     Case 0
-                        InitConfig(str_Num + I1 * 1) = &H2020
+                        InitConfig(str_Num + I1) = &H2020
                     Case 1
-                        ModConfig(str_Num + I1 * 1) = &H2020
+                        ModConfig(str_Num + I1) = &H2020
                     Case Else
-                        IndataConfig(str_Num + I1 * 1) = &H2020
+                        IndataConfig(str_Num + I1) = &H2020
                 End Select
 
             Next I1

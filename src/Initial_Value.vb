@@ -29,7 +29,6 @@ Module Initial_Value
             GetActionName(pos + 14) = "Reserved"
             GetActionName(pos + 15) = "Reserved"
 
-            pos = 1
             ' The eight enums fill the blocks at 16, 32, ..., 128. The last slot written is 128 +
             ' 15 = 143, the array's upper bound, so a ninth enum block would not fit.
             For i As Integer = 0 To 15
