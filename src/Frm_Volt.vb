@@ -4,7 +4,7 @@ Option Explicit On
 Public Class Frm_Volt
     Private Start_Add As Integer = 0
 
-    Private Sub Frm_Gens_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+    Private Sub Frm_Volt_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         ' Flag 1 reloads from the table and 2 saves into it. The flag is reset to 0 for any value,
         ' so the next Enabled change does nothing unless it is set again.
         If Define.ReadWriteFlag = 1 Then
@@ -15,12 +15,12 @@ Public Class Frm_Volt
         Define.ReadWriteFlag = 0
     End Sub
 
-    Private Sub Frm_Gens_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub Frm_Volt_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Closing the form saves its values into the table.
         WriteValue()
     End Sub
 
-    Private Sub Frm_Gens_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Volt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ComboBox1.Items.Clear()
         ' The items must be filled before ReadValue sets SelectedIndex. For any language value
         ' other than 0 or 1 the list stays empty, so that assignment fails and the error message
