@@ -6,7 +6,7 @@ Module Common
     ''' is not retried until the name changes, so the error box shows only once.
     ''' </summary>
     Public Function OpenCom() As Boolean
-        On Error GoTo err_Renamed
+        On Error GoTo ErrHandler
 
         If InitValue(2) = "USB" Then
             If COM.IsOpen Then COM.Close()
@@ -34,7 +34,7 @@ Module Common
         Com_Err = False
         Return True
 
-err_Renamed:
+ErrHandler:
 
         ' Any error here, including a failed Open, shows the message and sets Com_Err.
         MsgBox(Err.Description, MsgBoxStyle.Exclamation)
@@ -837,9 +837,9 @@ Exit_Str:
         Dim I1 As UInt16
         Dim indata As String = ""
         Dim str_data As UInt16
-        Dim Int16_Data1 As UInt16 = &H1FF
-        Dim Int16_Data3 As UInt16 = &H1FF
-        Dim tp_Int16_Data1 As UInt16 = 0
+        Dim Low_Byte As UInt16 = &H1FF
+        Dim Next_Byte As UInt16 = &H1FF
+        Dim Word_Num As UInt16 = 0
 
         If Len(str) > 0 Then
             str = str.Trim
@@ -849,70 +849,70 @@ Exit_Str:
                     str_data = InStr(StrWord, indata, CompareMethod.Text)
                     If str_data = 0 Then
                         str_data = 32
-                        Int16_Data3 = 32
+                        Next_Byte = 32
 
                     Else
                         str_data -= 1
-                        Int16_Data3 = CUShort(str_data And 255)
+                        Next_Byte = CUShort(str_data And 255)
                         str_data = CUShort((str_data >> 8) + 250)
                     End If
                 Else
                     str_data = Asc(indata)
-                    Int16_Data3 = &H1FF
+                    Next_Byte = &H1FF
                 End If
 
                 ' The first waiting byte goes into the low half, so it is read back first.
-                If Int16_Data1 = &H1FF Then
-                    Int16_Data1 = str_data
-                    str_data = Int16_Data3
-                    Int16_Data3 = &H1FF
+                If Low_Byte = &H1FF Then
+                    Low_Byte = str_data
+                    str_data = Next_Byte
+                    Next_Byte = &H1FF
                 End If
                 If str_data <> &H1FF Then
                     ' In the tenth word a lead byte would have no room for its index byte, so it
                     ' becomes a space.
-                    If tp_Int16_Data1 = 9 Then
+                    If Word_Num = 9 Then
                         If str_data >= 250 Then str_data = 32
                     End If
 
                     Select Case Indata_fig
                         Case 0
-                            InitConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                            InitConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                         Case 1
-                            ModConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                            ModConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                         Case Else
-                            IndataConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                            IndataConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                     End Select
 
                     ' Characters beyond the tenth word are dropped.
-                    If tp_Int16_Data1 >= 9 Then Exit Sub
+                    If Word_Num >= 9 Then Exit Sub
 
-                    Int16_Data1 = Int16_Data3
+                    Low_Byte = Next_Byte
                     str_data = &H1FF
-                    Int16_Data3 = &H1FF
+                    Next_Byte = &H1FF
 
-                    tp_Int16_Data1 += 1
+                    Word_Num += 1
                 End If
 
             Next I1
-            If Int16_Data1 = &H1FF Then Int16_Data1 = 32
+            If Low_Byte = &H1FF Then Low_Byte = 32
             str_data = 32
-            Int16_Data3 = 32
+            Next_Byte = 32
 
 
             ' Leftover words are padded with spaces. "AB" writes &H4241 and then nine &H2020
             ' words.
-            For tp_Int16_Data1 = tp_Int16_Data1 To 9
+            For Word_Num = Word_Num To 9
                 Select Case Indata_fig
                     Case 0
-                        InitConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                        InitConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                     Case 1
-                        ModConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                        ModConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                     Case Else
-                        IndataConfig(str_Num + tp_Int16_Data1) = CUShort((str_data << 8)) + Int16_Data1
+                        IndataConfig(str_Num + Word_Num) = (str_data << 8) + Low_Byte
                 End Select
 
-                Int16_Data1 = 32
-            Next tp_Int16_Data1
+                Low_Byte = 32
+            Next Word_Num
 
 
         Else
