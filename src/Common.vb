@@ -90,7 +90,7 @@ ErrHandler:
     ''' </summary>
     Public Function ReadModConfig() As Boolean
         If OpenCom() = False Then Return False
-        If InitValue(0) <> "VCM100" And InitValue(0) <> "HMP300-S" Then
+        If InitValue(0) <> MODULE_STR And InitValue(0) <> MODULE_300S Then
             Return False
         End If
 
@@ -115,7 +115,7 @@ ErrHandler:
             If ComCmd.WConfig = False Then FrmMain.ToolStripProgressBar1.Value = 100
         End If
 
-        If InitValue(0) = "HMP300-S" Then
+        If InitValue(0) = MODULE_300S Then
             If ReadWriteData(ModAddr, 3, 1116, 15, 0) Then '读取重载/非重载相关数据
                 If ComCmd.WConfig = False Then FrmMain.ToolStripProgressBar1.Value = 100
             End If
@@ -289,16 +289,16 @@ Avai:
                                 STData = 0
                             Case 1200
                                 ReDim Preserve InData(111)
-                                STData = 22
+                                STData = CONFIG_PY1
                             Case 1100
                                 ReDim Preserve InData(111)
-                                STData = 55
+                                STData = CONFIG_PY2
                             Case 1400
                                 ReDim Preserve InData(111)
-                                STData = 71
+                                STData = CONFIG_PY4
                             Case 1300
                                 ReDim Preserve InData(111)
-                                STData = 87
+                                STData = CONFIG_PY5
                             Case 0
                                 ReDim Preserve InData(391)
                                 STData = 0
@@ -308,7 +308,7 @@ Avai:
                                 STData = 0
                             Case 1116
                                 ReDim Preserve InData(111)
-                                STData = 97
+                                STData = CONFIG_PY6
                         End Select
                     Else
                         ' All other reads use a 398-entry InData filled from index 0.
@@ -725,7 +725,7 @@ Avai:
     ''' or update value falls back to "0", a blank first operator password to "9600".
     ''' </summary>
     Public Sub ReadInitValue()
-        InitValue(0) = "VCM100"
+        InitValue(0) = MODULE_STR
         InitValue(1) = My.Settings.Languange
         InitValue(2) = "USB"
         InitValue(3) = My.Settings.Technician1
@@ -753,7 +753,7 @@ Avai:
     ''' The model name is always saved as "VCM100".
     ''' </summary>
     Public Sub SaveConfig()
-        My.Settings.ModName = "VCM100"
+        My.Settings.ModName = MODULE_STR
         My.Settings.Languange = InitValue(1)
         My.Settings.COM = InitValue(2)
         My.Settings.Technician1 = InitValue(3)

@@ -251,7 +251,7 @@ Module Initial_Value
             GetName(Pos + 20) = "带载电压"
             GetName(Pos + 21) = "保留"
 
-            Pos = 22
+            Pos = CONFIG_PY1
             GetName(Pos + 0) = "电流互感器变比"
             GetName(Pos + 1) = "额定满载电流"
             GetName(Pos + 2) = "额定功率"
@@ -286,7 +286,7 @@ Module Initial_Value
             GetName(Pos + 31) = "差动电流跳闸值"
             GetName(Pos + 32) = "差动电流跳闸延时"
 
-            Pos = 55
+            Pos = CONFIG_PY2
             GetName(Pos + 0) = "额定频率(Hz)"
             GetName(Pos + 1) = "过频警告使能"
             GetName(Pos + 2) = "过频警告阈值百分比"
@@ -306,7 +306,7 @@ Module Initial_Value
             ' Only the Chinese branch checks the model in InitValue(0). For HMP300-S, slots 55..67
             ' get the 60 Hz names and 68 becomes reserved. Slots 69 and 70 keep the labels set
             ' just above.
-            If InitValue(0) = "HMP300-S" Then
+            If InitValue(0) = MODULE_300S Then
                 GetName(Pos + 0) = "过频警告使能_60Hz"
                 GetName(Pos + 1) = "过频警告阈值百分比_60Hz"
                 GetName(Pos + 2) = "过频警告延时_60Hz(s)"
@@ -324,8 +324,8 @@ Module Initial_Value
                 GetName(Pos + 13) = "保留"
             End If
 
-            Pos = 71
-            Pos = 71
+            Pos = CONFIG_PY3
+            Pos = CONFIG_PY4
             ' Output i + 1 takes the four slots from 71 + 4 * i to 71 + 4 * i + 3; for example,
             ' output 3 uses 79..82. The loop therefore ends at 86, just before the module block at
             ' 87.
@@ -336,7 +336,7 @@ Module Initial_Value
                 GetName(Pos + 4 * i + 3) = "B列输出"
             Next
 
-            Pos = 87
+            Pos = CONFIG_PY5
             GetName(Pos + 0) = "模块类型"
             GetName(Pos + 1) = "模块地址"
             GetName(Pos + 2) = "CANBUS通信波特率"
@@ -374,7 +374,7 @@ Module Initial_Value
             GetName(Pos + 20) = "Load Voltage" '7501DH
             GetName(Pos + 21) = "Reserved" '7501DH
 
-            Pos = 22
+            Pos = CONFIG_PY1
             GetName(Pos + 0) = "CT Primary(/5)" '7501EH
             GetName(Pos + 1) = "Full Load Rating(A)" '7501FH
             GetName(Pos + 5) = "Over Current Warn Enable" '75023H
@@ -411,7 +411,7 @@ Module Initial_Value
             GetName(Pos + 31) = "Set Value" '7503DH
             GetName(Pos + 32) = "Trip Delay" '7503EH
 
-            Pos = 55
+            Pos = CONFIG_PY2
             GetName(Pos + 0) = "Rated Frequency(Hz)"
             GetName(Pos + 1) = "Over Frequency Warn Enable "
             GetName(Pos + 2) = "Over Frequency Warn Value "
@@ -429,8 +429,8 @@ Module Initial_Value
             GetName(Pos + 14) = "Under Freq. Threshold"
             GetName(Pos + 15) = "Reserved"
 
-            Pos = 71
-            Pos = 71
+            Pos = CONFIG_PY3
+            Pos = CONFIG_PY4
             For i = 0 To 3
                 ' & binds more loosely than +, so i + 1 is added before joining: i = 0 gives
                 ' "Output 1 Config", not "Output 01 Config".
@@ -440,7 +440,7 @@ Module Initial_Value
                 GetName(Pos + 4 * i + 3) = "B Output"
             Next
 
-            Pos = 87
+            Pos = CONFIG_PY5
             GetName(Pos + 2) = "CANBUS Baud Rate" '75058H
             GetName(Pos + 4) = "Language Selection" '7505AH
             GetName(Pos + 3) = "Password" '75054H
@@ -490,7 +490,7 @@ Module Initial_Value
         InitConfig(Pos + 20) = 90
         InitConfig(Pos + 21) = 0
 
-        Pos = 22
+        Pos = CONFIG_PY1
         InitConfig(Pos + 0) = 500
         InitConfig(Pos + 1) = 500
         InitConfig(Pos + 2) = 276
@@ -525,7 +525,7 @@ Module Initial_Value
         InitConfig(Pos + 31) = 20
         InitConfig(Pos + 32) = 10
 
-        Pos = 55
+        Pos = CONFIG_PY2
         InitConfig(Pos + 0) = 500
         InitConfig(Pos + 1) = 1
         InitConfig(Pos + 2) = 110
@@ -544,8 +544,8 @@ Module Initial_Value
         InitConfig(Pos + 15) = 0
 
 
-        Pos = 71
-        Pos = 71
+        Pos = CONFIG_PY3
+        Pos = CONFIG_PY4
         Dim i As Integer = 0
         '1#配置 
         InitConfig(Pos + 4 * i + 0) = 0
@@ -571,7 +571,7 @@ Module Initial_Value
         InitConfig(Pos + 4 * i + 2) = 0
         InitConfig(Pos + 4 * i + 3) = 0
         '5#配置 11
-        Pos = 87
+        Pos = CONFIG_PY5
         InitConfig(Pos + 0) = 0
         InitConfig(Pos + 1) = 1
         InitConfig(Pos + 2) = 0
@@ -583,7 +583,7 @@ Module Initial_Value
         InitConfig(Pos + 8) = 0
         ' Index 96 is never assigned, so it keeps the value the ReDim gave it. From here the block
         ' covers 97..111, which have no label in GetName.
-        Pos = 97
+        Pos = CONFIG_PY6
         InitConfig(Pos + 0) = 0
         InitConfig(Pos + 1) = 0
         InitConfig(Pos + 2) = 0
