@@ -1,8 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The jobs run from the main window, started as the program starts it: the default instance of
-''' FrmMain shown, with the voltage page opened by its Load.
+''' Each test runs the program from the main window, started as the program starts it: the
+''' default instance of FrmMain shown, with the voltage page opened by its Load.
 ''' </summary>
 Public Class ProgramTests
     Implements IDisposable
